@@ -21,7 +21,7 @@ Public Class frmSelectItems
         If cbWallpaperUse.SelectedIndex = -1 Then Return
         ' The item text is the file name, e.g. "vampire_knight3" loads
         ' MainProgDir\Files\Wall\vampire_knight3.jpg.
-        frmPreview.picPreview.Image = Image.FromFile(MainProgDir & "\Files\Wall\" & cbWallpaperUse.SelectedItem.ToString & ".jpg")
+        frmPreview.picPreview.Image = Image.FromFile(IO.Path.Combine(MainProgDir, "Files", "Wall", cbWallpaperUse.SelectedItem.ToString & ".jpg"))
         frmPreview.ShowDialog()
     End Sub
 
