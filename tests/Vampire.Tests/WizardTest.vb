@@ -16,11 +16,12 @@ Public MustInherit Class WizardTest
         GetAllDir()
         IO.Directory.SetCurrentDirectory(MainProgDir)
         IO.File.Delete("config.txt")
-        IO.File.Delete("Backup")
         If IO.Directory.Exists("Backup") Then IO.Directory.Delete("Backup", True)
+        IO.File.Delete("Backup")
         For Each key In {"Control Panel", "AppEvents", "Software"}
             Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(key, False)
         Next
+        ReadConfig()
     End Sub
 
     Sub Dispose() Implements IDisposable.Dispose
