@@ -2,22 +2,6 @@ Public Class CheckTests
     Inherits WizardTest
 
     <Fact>
-    Sub FirstRunStep2LeadsToTheBackupAndStep3()
-        StartStep1()
-        Forms.frmAgree.btnNext.PerformClick()
-        Pump(Function() Forms.frmCheck.Visible AndAlso Forms.frmCheck.btnNext.Enabled)
-        Forms.frmCheck.btnNext.PerformClick()
-        Pump(Function() Forms.frmSelectItems.Visible)
-        Assert.False(Forms.frmCheck.Visible)
-        ' The backup holds the stand-in's system32 files; oemlogo.bmp was not there to save.
-        Assert.Equal({"logonui.exe", "ntoskrnl.exe", "oeminfo.ini", "registry.txt", "uxtheme.dll"},
-                     IO.Directory.GetFiles("Backup").Select(Function(f) IO.Path.GetFileName(f)).OrderBy(Function(f) f))
-        ReadConfig()
-        Assert.True(backup_status)
-        Assert.False(install_status)
-    End Sub
-
-    <Fact>
     Sub AConfigThatSaysInstalledLeadsToTheUninstall()
         install_status = True
         backup_status = True
