@@ -5,10 +5,7 @@ Public Class BackupTests
     Sub FirstRunBacksUpThroughStep2AndOpensStep3()
         Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\Desktop", "Wallpaper", "Bliss.bmp")
         Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\Cursors", "Arrow", "arrow_m.cur")
-        StartStep1()
-        Forms.frmAgree.btnNext.PerformClick()
-        Pump(Function() Forms.frmCheck.Visible AndAlso Forms.frmCheck.btnNext.Enabled)
-        Forms.frmCheck.btnNext.PerformClick()
+        ContinueFromStep1()
         Pump(Function() Forms.frmSelectItems.Visible)
         ' oemlogo.bmp was not there to save; only values that exist are saved.
         Assert.Equal({"logonui.exe", "ntoskrnl.exe", "oeminfo.ini", "registry.txt", "uxtheme.dll"},
@@ -25,10 +22,7 @@ Public Class BackupTests
     Sub ALaterRunSkipsTheBackup()
         backup_status = True
         UpdateConfig()
-        StartStep1()
-        Forms.frmAgree.btnNext.PerformClick()
-        Pump(Function() Forms.frmCheck.Visible AndAlso Forms.frmCheck.btnNext.Enabled)
-        Forms.frmCheck.btnNext.PerformClick()
+        ContinueFromStep1()
         Pump(Function() Forms.frmSelectItems.Visible)
         Assert.False(IO.Directory.Exists("Backup"))
     End Sub

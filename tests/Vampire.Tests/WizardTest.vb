@@ -25,6 +25,11 @@ Public MustInherit Class WizardTest
     End Sub
 
     Sub Dispose() Implements IDisposable.Dispose
+        CloseForms()
+    End Sub
+
+    ' Ends a run of the program: a new run starts with new forms.
+    Protected Sub CloseForms()
         For Each form In Application.OpenForms.Cast(Of Form).ToArray()
             form.Dispose()
         Next
@@ -63,5 +68,13 @@ Public MustInherit Class WizardTest
     Protected Sub StartStep1()
         Forms.frmAgree.Show()
         Pump(Function() Forms.frmAgree.Text <> "Step1: Agree to install/uninstall")
+    End Sub
+
+    ' From Step 1 through Step 2 to the form that Step 2 opens.
+    Protected Sub ContinueFromStep1()
+        StartStep1()
+        Forms.frmAgree.btnNext.PerformClick()
+        Pump(Function() Forms.frmCheck.Visible AndAlso Forms.frmCheck.btnNext.Enabled)
+        Forms.frmCheck.btnNext.PerformClick()
     End Sub
 End Class
