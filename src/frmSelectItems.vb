@@ -74,10 +74,13 @@ Public Class frmSelectItems
         ' Each checked part with a choice must also have a selection before installing.
         If chkItems.GetItemChecked(1) = True And cbLogonUse.SelectedIndex = -1 Then
             MsgBox("Please select the logon screen that you want to install", MsgBoxStyle.Information, "Missing information")
+            TimerCheck.Start()
         ElseIf chkItems.GetItemChecked(2) = True And cbWallpaperUse.SelectedIndex = -1 Then
             MsgBox("Please select the wallpaper that you want to use", MsgBoxStyle.Information, "Missing information")
+            TimerCheck.Start()
         ElseIf chkItems.GetItemChecked(5) = True And cbStyleUse.SelectedIndex = -1 Then
             MsgBox("Please select the visual style that you want to use", MsgBoxStyle.Information, "Missing information")
+            TimerCheck.Start()
         Else
             Select Case MsgBox("Do you want to install it now?", MsgBoxStyle.YesNo, "Are you ready?")
                 Case MsgBoxResult.Yes

@@ -37,7 +37,11 @@ Public Class SelectItemsTests
         step3.btnInstall.PerformClick()
         Assert.Equal({"Missing information"}, boxes)
         Assert.False(Forms.frmInstallProgress.Visible)
+        ' After the message the tick goes on, so a part checked now gets its choice.
+        step3.chkItems.SetItemChecked(5, True)
+        Pump(Function() step3.cbStyleUse.Enabled)
         step3.cbWallpaperUse.SelectedIndex = 0
+        step3.cbStyleUse.SelectedIndex = 0
         boxes = Answering(DialogResult.Yes)
         step3.btnInstall.PerformClick()
         Assert.Equal({"Are you ready?"}, boxes)
