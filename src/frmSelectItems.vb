@@ -60,7 +60,6 @@ Public Class frmSelectItems
     End Sub
 
     Private Sub btnInstall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInstall.Click
-        Dim result As MsgBoxResult
         ' Stopped so the tick cannot change the controls while a message box is open.
         TimerCheck.Stop()
         ' part_status uses the same index order as chkItems.
@@ -109,7 +108,6 @@ Public Class frmSelectItems
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        Dim result As MsgBoxResult
         TimerCheck.Stop()
         Select Case MsgBox("Do you want to exit ?", MsgBoxStyle.YesNo, "Exit Setup")
             ' End stops the process at once, without closing forms.
