@@ -14,7 +14,7 @@ Public Class frmUninstallProgress
         thr.Start()
     End Sub
 
-    Private Sub frmIUProgress_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub frmUninstallProgress_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         'Set up var
         InitUninstall()
         btnFinish.Enabled = False
