@@ -27,11 +27,11 @@ Partial Class frmSelectItems
         Me.cbLogonUse = New System.Windows.Forms.ComboBox
         Me.lblLogonUse = New System.Windows.Forms.Label
         Me.btnPreviewWall = New System.Windows.Forms.Button
-        Me.Label8 = New System.Windows.Forms.Label
+        Me.lblWallpaperUse = New System.Windows.Forms.Label
         Me.cbWallpaperUse = New System.Windows.Forms.ComboBox
         Me.btnPreviewStyle = New System.Windows.Forms.Button
         Me.cbStyleUse = New System.Windows.Forms.ComboBox
-        Me.Label11 = New System.Windows.Forms.Label
+        Me.lblStyleUse = New System.Windows.Forms.Label
         Me.btnCancel = New System.Windows.Forms.Button
         Me.btnInstall = New System.Windows.Forms.Button
         Me.TimerCheck = New System.Windows.Forms.Timer(Me.components)
@@ -92,14 +92,14 @@ Partial Class frmSelectItems
         Me.btnPreviewWall.Text = "Preview"
         Me.btnPreviewWall.UseVisualStyleBackColor = True
         '
-        'Label8
+        'lblWallpaperUse
         '
-        Me.Label8.AutoSize = True
-        Me.Label8.Location = New System.Drawing.Point(148, 87)
-        Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(269, 13)
-        Me.Label8.TabIndex = 14
-        Me.Label8.Text = "Select the wallpaper that you want to use after installing"
+        Me.lblWallpaperUse.AutoSize = True
+        Me.lblWallpaperUse.Location = New System.Drawing.Point(148, 87)
+        Me.lblWallpaperUse.Name = "lblWallpaperUse"
+        Me.lblWallpaperUse.Size = New System.Drawing.Size(269, 13)
+        Me.lblWallpaperUse.TabIndex = 14
+        Me.lblWallpaperUse.Text = "Select the wallpaper that you want to use after installing"
         '
         'cbWallpaperUse
         '
@@ -130,14 +130,14 @@ Partial Class frmSelectItems
         Me.cbStyleUse.Size = New System.Drawing.Size(256, 21)
         Me.cbStyleUse.TabIndex = 17
         '
-        'Label11
+        'lblStyleUse
         '
-        Me.Label11.AutoSize = True
-        Me.Label11.Location = New System.Drawing.Point(148, 138)
-        Me.Label11.Name = "Label11"
-        Me.Label11.Size = New System.Drawing.Size(275, 13)
-        Me.Label11.TabIndex = 16
-        Me.Label11.Text = "Select the visual style that you want to use after installing"
+        Me.lblStyleUse.AutoSize = True
+        Me.lblStyleUse.Location = New System.Drawing.Point(148, 138)
+        Me.lblStyleUse.Name = "lblStyleUse"
+        Me.lblStyleUse.Size = New System.Drawing.Size(275, 13)
+        Me.lblStyleUse.TabIndex = 16
+        Me.lblStyleUse.Text = "Select the visual style that you want to use after installing"
         '
         'btnCancel
         '
@@ -171,9 +171,9 @@ Partial Class frmSelectItems
         Me.Controls.Add(Me.btnInstall)
         Me.Controls.Add(Me.btnPreviewStyle)
         Me.Controls.Add(Me.cbStyleUse)
-        Me.Controls.Add(Me.Label11)
+        Me.Controls.Add(Me.lblStyleUse)
         Me.Controls.Add(Me.btnPreviewWall)
-        Me.Controls.Add(Me.Label8)
+        Me.Controls.Add(Me.lblWallpaperUse)
         Me.Controls.Add(Me.cbWallpaperUse)
         Me.Controls.Add(Me.btnPreviewLogon)
         Me.Controls.Add(Me.cbLogonUse)
@@ -196,11 +196,11 @@ Partial Class frmSelectItems
     Friend WithEvents cbLogonUse As System.Windows.Forms.ComboBox
     Friend WithEvents lblLogonUse As System.Windows.Forms.Label
     Friend WithEvents btnPreviewWall As System.Windows.Forms.Button
-    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents lblWallpaperUse As System.Windows.Forms.Label
     Friend WithEvents cbWallpaperUse As System.Windows.Forms.ComboBox
     Friend WithEvents btnPreviewStyle As System.Windows.Forms.Button
     Friend WithEvents cbStyleUse As System.Windows.Forms.ComboBox
-    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents lblStyleUse As System.Windows.Forms.Label
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents btnInstall As System.Windows.Forms.Button
     Friend WithEvents TimerCheck As System.Windows.Forms.Timer
